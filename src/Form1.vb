@@ -122,9 +122,9 @@ Public Class Form1
         If Strings.Right(Application.StartupPath, 1) = "" Then
             Fullpath = Application.StartupPath
         Else
-            ' Fullpath keeps a trailing backslash so relative paths such as "data\b0" can be
-            ' appended directly.
-            Fullpath = Application.StartupPath & "\"
+            ' Fullpath keeps a trailing separator of the platform so relative paths such as
+            ' "data/b0", which Windows takes too, can be appended directly.
+            Fullpath = Application.StartupPath & IO.Path.DirectorySeparatorChar
         End If
         ' AutoRing is the flag PictureBox1_Click flips. MoveEnable 1 allows window dragging.
         AutoRing = 1
@@ -134,9 +134,9 @@ Public Class Form1
         RingTimes = 0
         RingTimes1 = 0
         '日期初始化
-        Xingqi = Now.DayOfWeek
-        ' Xingqi and MyDay use DayOfWeek numbering, Sunday 0 to Saturday 6, which is what
-        ' LoadAutoRing compares against dayoftheweek.
+        Xingqi = Weekday(Now, FirstDayOfWeek.Monday)
+        ' Xingqi and MyDay number the days Monday 1 to Sunday 7, as the settings window stores
+        ' dayoftheweek, which LoadAutoRing compares against.
         MyDay = Xingqi
         ' Start time of this run; Timer2_Tick measures the two-hour trial limit and backward clock
         ' changes from it.
@@ -182,7 +182,7 @@ Public Class Form1
         '初始化窗体
         Check2.Checked = (IsLink <> 0)
         '初始化背景
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b0" & FormColor & ".dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b0" & FormColor & ".dat")
         '加载快捷按钮设置
         LoadShortCut()
         '加载快捷按钮音乐地址
@@ -219,13 +219,9 @@ Public Class Form1
         Combo2.Items.Add("星期六")
         Combo2.Items.Add("星期天")
         Combo2.EndUpdate()
-        ' Maps DayOfWeek to the combo order: Sunday 0 goes to index 6, and any other day moves
-        ' down one, so Wednesday 3 becomes index 2.
-        If MyDay = 0 Then
-            Combo2.SelectedIndex = 6
-        Else
-            Combo2.SelectedIndex = Xingqi - 1
-        End If
+        ' Maps the day to the combo order: each day moves down one, so Wednesday 3 becomes index
+        ' 2 and Sunday 7 index 6.
+        Combo2.SelectedIndex = Xingqi - 1
         Combo3.BeginUpdate()
         ' Index 0 and 1 match the Weather values 0 and 1 that LoadAutoRing receives.
         Combo3.Items.Add("晴好天气")
@@ -242,6 +238,10 @@ Public Class Form1
     End Sub
 #End Region
 #Region "窗体移动"
+    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        ' The grab offset is where the form was pressed, in its own coordinates.
+        mouse_offset = New Point(e.X, e.Y)
+    End Sub
     ''' <summary>
     ''' Any click on the form body closes an open skin palette.
     ''' </summary>
@@ -312,12 +312,12 @@ Public Class Form1
         ' Each click swaps the button image, toggles AutoRing between 0 and 1, and enables or
         ' disables the Ring timer, which drives both automatic bells and scheduled shutdown.
         If AutoRing = 0 Then
-            PictureBox1.Image = System.Drawing.Image.FromFile(Fullpath & "data\r2.dat")
+            PictureBox1.Image = System.Drawing.Image.FromFile(Fullpath & "data/r2.dat")
             AutoRing = 1
             Ring.Enabled = False
             Label17.Text = "手动模式启用，所有闹铃停止！"
         Else
-            PictureBox1.Image = System.Drawing.Image.FromFile(Fullpath & "data\r21.dat")
+            PictureBox1.Image = System.Drawing.Image.FromFile(Fullpath & "data/r21.dat")
             AutoRing = 0
             Ring.Enabled = True
             Label17.Text = "自动闹铃模式打开！"
@@ -342,9 +342,9 @@ Public Class Form1
         End If
     End Sub
     Private Sub c1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1.Click
-        ' Swatch n loads data\b0n.dat, the same name pattern Form1_Load builds from FormColor, and
+        ' Swatch n loads data/b0n.dat, the same name pattern Form1_Load builds from FormColor, and
         ' passes n to ChangeColor.
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b01.dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b01.dat")
         HideColor()
         ChangeColor(1)
     End Sub
@@ -360,22 +360,22 @@ Public Class Form1
         PictureBox2.Visible = False
     End Sub
     Private Sub c2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c2.Click
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b02.dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b02.dat")
         HideColor()
         ChangeColor(2)
     End Sub
     Private Sub c3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c3.Click
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b03.dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b03.dat")
         HideColor()
         ChangeColor(3)
     End Sub
     Private Sub c4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c4.Click
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b04.dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b04.dat")
         HideColor()
         ChangeColor(4)
     End Sub
     Private Sub c5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c5.Click
-        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data\b05.dat")
+        Me.BackgroundImage = System.Drawing.Image.FromFile(Fullpath & "data/b05.dat")
         HideColor()
         ChangeColor(5)
     End Sub
@@ -578,7 +578,7 @@ Public Class Form1
         ' The weekday comes from the clock, not from temp2, so the weekday combo does not change
         ' shutdown. Only rows with inuse=1 at a time still ahead are taken, by the same hour and
         ' minute rule as the bells.
-        Sqlstr = "select top 1 * from ( select * from poweroff where project=" & temp1 & " and dayoftheweek=" & CInt(Now.DayOfWeek) & " and int(offhour)>=" & Now.Hour & " and inuse=1) where not (int(offhour)=hour(now()) and int(offminute)<= minute(now()))"
+        Sqlstr = "select top 1 * from ( select * from poweroff where project=" & temp1 & " and dayoftheweek=" & Weekday(Now, FirstDayOfWeek.Monday) & " and int(offhour)>=" & Now.Hour & " and inuse=1) where not (int(offhour)=hour(now()) and int(offminute)<= minute(now()))"
         rs.Open(Sqlstr, conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         If rs.EOF = False Then
             IsPowerOff = 1
@@ -859,14 +859,14 @@ L0:     Return False
                 WeatherPic1.Visible = False
                 WeatherPic2.Visible = False
                 WeatherPic.Visible = True
-                WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data\a_" & Weather1)
+                WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data/a_" & Weather1)
             Else
                 WeatherPic.Image = Nothing
                 WeatherPic.Visible = False
                 WeatherPic1.Visible = True
                 WeatherPic2.Visible = True
-                WeatherPic1.Image = System.Drawing.Image.FromFile(Fullpath & "data\b_" & Weather1)
-                WeatherPic2.Image = System.Drawing.Image.FromFile(Fullpath & "data\" & Weather2)
+                WeatherPic1.Image = System.Drawing.Image.FromFile(Fullpath & "data/b_" & Weather1)
+                WeatherPic2.Image = System.Drawing.Image.FromFile(Fullpath & "data/" & Weather2)
             End If
             ' The shown text is the part of the seventh item after its last space.
             WeatherTxt.Text = Strings.Right(stemp(6), Len(stemp(6)) - InStrRev(stemp(6), " "))
@@ -893,7 +893,7 @@ L0:     Return False
             WeatherPic1.Visible = False
             WeatherPic2.Visible = False
             WeatherPic.Visible = True
-            WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data\a_0.dat")
+            WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data/a_0.dat")
             WeatherTxt.Text = "手动调整模式"
         End If
         AutoChange = False
@@ -907,7 +907,7 @@ L1:     Label17.Text = "联网不成功，启动良好天气模式！"
         WeatherPic1.Visible = False
         WeatherPic2.Visible = False
         WeatherPic.Visible = True
-        WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data\a_0.dat")
+        WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data/a_0.dat")
         WeatherTxt.Text = "手动调整模式"
         AutoChange = False
     End Sub
@@ -922,11 +922,11 @@ L1:     Label17.Text = "联网不成功，启动良好天气模式！"
             WeatherPic2.Visible = False
             Select Case Combo3.SelectedIndex
                 Case 0
-                    WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data\a_0.dat")
+                    WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data/a_0.dat")
                     WeatherTxt.Text = "手动调整模式"
                     Weather = 0
                 Case 1
-                    WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data\a_5.dat")
+                    WeatherPic.Image = System.Drawing.Image.FromFile(Fullpath & "data/a_5.dat")
                     WeatherTxt.Text = "手动调整模式"
                     Weather = 1
             End Select
@@ -1015,8 +1015,9 @@ L0:     MsgBox("保存列表失败，请稍后再试！")
 #Region "星期设置"
     Private Sub Combo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo2.SelectedIndexChanged
         If InitForm = True Then Exit Sub
-        ' MyDay takes the combo index as it is before the schedule is reloaded.
-        MyDay = Combo2.SelectedIndex
+        ' MyDay takes the combo index plus one, Monday 1 to Sunday 7, before the schedule is
+        ' reloaded.
+        MyDay = Combo2.SelectedIndex + 1
         Auto = LoadAutoRing(project, MyDay, Weather)
     End Sub
 #End Region

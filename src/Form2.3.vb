@@ -451,11 +451,11 @@ err1:
 
 
     ''' <summary>
-    ''' Entering the power-off tab always loads with argument 1.
+    ''' Entering the power-off tab, or choosing a plan in Combo30, loads the plan Combo30 names.
     ''' </summary>
-    Private Sub TabPage4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage4.Enter
+    Private Sub TabPage4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage4.Enter, Combo30.SelectedIndexChanged
 
-        Call LoadPowerOff(1)
+        Call LoadPowerOff(Combo30.SelectedIndex + 1)
     End Sub
 
 
