@@ -1,6 +1,8 @@
 Imports System.Reflection
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one thread that owns the program's default instances (My.Forms keeps one
 ''' set per thread), answers message boxes and file dialogs there, and gives each test a fresh
@@ -201,7 +203,7 @@ Friend Module Ui
     ''' Calls a member of the program that is not public, as its own events would.
     ''' </summary>
     Friend Function Invoke(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+        Return Unwrapped(target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance), target, args)
     End Function
 
     ''' <summary>
@@ -215,6 +217,18 @@ Friend Module Ui
     ''' Raises a control's event through its On method, e.g. OnEnter for a tab page.
     ''' </summary>
     Friend Sub Raise(ByVal c As Control, ByVal method As String)
-        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Unwrapped(GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance), c, {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' Invokes a method and lets an exception it throws through as it is.
+    ''' </summary>
+    Private Function Unwrapped(ByVal method As MethodInfo, ByVal target As Object, ByVal args() As Object) As Object
+        Try
+            Return method.Invoke(target, args)
+        Catch ex As TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
+        End Try
+    End Function
 End Module
