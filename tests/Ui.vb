@@ -134,7 +134,7 @@ Friend Module Ui
     ''' </summary>
     Friend Function WeatherShown(ByVal city As String, ByVal networking As Boolean) As String()
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", Quoted("WindowsApplication1.Tests.exe") & " " & city & " " & networking) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        WeatherShown = p.StandardOutput.ReadToEnd().Trim().Split("|"c)
+        WeatherShown = p.StandardOutput.ReadLine().Split("|"c)
         p.WaitForExit()
     End Function
 
