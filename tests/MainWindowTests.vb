@@ -2,7 +2,6 @@
 ''' One test for each job of the main window, J1 to J18, through Form1's default instance.
 ''' </summary>
 Public Class MainWindowTests
-    Private Const Bell As String = "insert into schedule(ringfile,starthour,startminute,dayoftheweek,times,weather,project) values "
 
     Private Shared Sub Tick()
         Ui.Invoke(MainWindow, "Ring_Tick", Nothing, EventArgs.Empty)
@@ -38,7 +37,7 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Ui.Behind()
                    Dim at As Date = Now.AddMinutes(1)
-                   Ui.Sql("delete from schedule; " & Bell & "(2,'" & at.ToString("HH") & "','" & at.ToString("mm") & "',0,2,0,1), (3,'23','59',0,0,0,1);")
+                   Ui.Sql("delete from schedule; " & Ui.Bell & "(2,'" & at.ToString("HH") & "','" & at.ToString("mm") & "',0,2,0,1), (3,'23','59',0,0,0,1);")
                    Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, 0S)
                    Tick()
                    Assert.Equal("下次闹铃：" & at.Hour & "时" & at.ToString("mm") & "分", MainWindow.Label18.Text)
@@ -143,7 +142,7 @@ Public Class MainWindowTests
     Public Sub J08_PlanDayAndWeatherChoicesReloadTheNextBell()
         Ui.Run(Sub()
                    Ui.Behind()
-                   Ui.Sql("delete from schedule; " & Bell & "(1,'23','40',0,0,0,1), (1,'23','30',0,0,0,2), (1,'23','51',1,0,0,2), (1,'23','52',2,0,0,2)," &
+                   Ui.Sql("delete from schedule; " & Ui.Bell & "(1,'23','40',0,0,0,1), (1,'23','30',0,0,0,2), (1,'23','51',1,0,0,2), (1,'23','52',2,0,0,2)," &
                           "(1,'23','53',3,0,0,2), (1,'23','54',4,0,0,2), (1,'23','55',5,0,0,2), (1,'23','56',6,0,0,2), (1,'23','57',7,0,0,2);")
                    MainWindow.Combo1.SelectedIndex = 1
                    Assert.Equal(2S, project)

@@ -4,7 +4,6 @@
 ''' weather fallbacks.
 ''' </summary>
 Public Class RulesTests
-    Private Const Bell As String = "insert into schedule(ringfile,starthour,startminute,dayoftheweek,times,weather,project) values "
 
     Private Shared Function NextBell(ByVal weather As Short) As String
         Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, weather)
@@ -24,7 +23,7 @@ Public Class RulesTests
                    Ui.Behind()
                    Dim soon As Date = Now.AddMinutes(1)
                    Dim other As Integer = MyDay Mod 7 + 1
-                   Ui.Sql("delete from schedule; " & Bell & "(1,'" & Now.ToString("HH") & "','" & Now.ToString("mm") & "',0,0,0,1)," &
+                   Ui.Sql("delete from schedule; " & Ui.Bell & "(1,'" & Now.ToString("HH") & "','" & Now.ToString("mm") & "',0,0,0,1)," &
                           "(1,'00','00'," & MyDay & ",0,0,1), (1,'23','59',0,0,0,1), (1,'23','50'," & other & ",0,0,1)," &
                           "(1,'23','51',0,0,1,1), (1,'23','52',0,0,0,2), (1,'" & soon.ToString("HH") & "','" & soon.ToString("mm") & "'," & MyDay & ",0,0,1);")
                    Assert.Equal(soon.Hour & ":" & soon.Minute, NextBell(0))

@@ -11,6 +11,7 @@ Imports System.Threading
 Friend Module Ui
     Friend Reply As DialogResult = DialogResult.Yes
     Friend ReadOnly Said As New List(Of String)
+    Friend Const Bell As String = "insert into schedule(ringfile,starthour,startminute,dayoftheweek,times,weather,project) values "
     Private Host As Form
     Private Shown As Boolean
     Private Dialog As FileDialog, DialogFile As String

@@ -74,7 +74,7 @@ End Class
 ''' </summary>
 Public Class Recordset
     Private ReadOnly Rows As New List(Of Object())
-    Private Names As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly Names As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
     Private Position As Integer
     Public State As Integer
 
