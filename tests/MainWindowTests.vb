@@ -251,10 +251,11 @@ Public Class MainWindowTests
                    Ui.PumpUntil(Function() Not MainWindow.Visible)
                    Assert.False(MainWindow.Visible)
                    Assert.True(MainWindow.NotifyIcon1.Visible)
-                   ' Under Mono the window is shown again only once the state has settled (see README).
+                   ' Under Mono the window is shown again only once the state has settled, and Resize
+                   ' may show the icon again until then (see README).
                    Ui.Invoke(MainWindow, "notifyIcon1_Click", Nothing, EventArgs.Empty)
-                   Ui.PumpUntil(Function() MainWindow.WindowState = FormWindowState.Normal)
                    Assert.False(MainWindow.NotifyIcon1.Visible)
+                   Ui.PumpUntil(Function() MainWindow.WindowState = FormWindowState.Normal)
                    Assert.Equal(FormWindowState.Normal, MainWindow.WindowState)
                    MainWindow.Visible = True
                    Ui.Invoke(MainWindow, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 30, 10, 0))
