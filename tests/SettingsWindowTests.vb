@@ -77,7 +77,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub J21_PlanIsCopiedOverTheTarget()
         Ui.Run(Sub()
-                   Ui.Sql("insert into schedule(ringfile,starthour,startminute,dayoftheweek,times,weather,project) values (1,'07','00',0,0,0,3);")
+                   Ui.Sql(Ui.Bell & "(1,'07','00',0,0,0,3);")
                    Dim f As Form2 = Opened()
                    Ui.Raise(f.TabPage2, "OnEnter")
                    f.Combo32.SelectedIndex = 2
