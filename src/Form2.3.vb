@@ -360,14 +360,16 @@ err1:
     End Sub
 
     ''' <summary>
-    ''' Entering the alarm tab always lists plan index 0, the same kind of index Command7 passes
+    ''' Choosing the alarm tab always lists plan index 0, the same kind of index Command7 passes
     ''' from Combo1.SelectedIndex.
     ''' </summary>
-    Private Sub TabPage2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage2.Enter
+    Private Sub TabPage2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        If TabControl1.SelectedTab IsNot TabPage2 Then Exit Sub
         Call Resetring(0)
     End Sub
 
-    Private Sub TabPage3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage3.Enter
+    Private Sub TabPage3_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        If TabControl1.SelectedTab IsNot TabPage3 Then Exit Sub
 
         Call LoadShortCut()
     End Sub
@@ -451,9 +453,10 @@ err1:
 
 
     ''' <summary>
-    ''' Entering the power-off tab, or choosing a plan in Combo30, loads the plan Combo30 names.
+    ''' Choosing the power-off tab, or a plan in Combo30 on it, loads the plan Combo30 names.
     ''' </summary>
-    Private Sub TabPage4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage4.Enter, Combo30.SelectedIndexChanged
+    Private Sub TabPage4_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged, Combo30.SelectedIndexChanged
+        If TabControl1.SelectedTab IsNot TabPage4 Then Exit Sub
 
         Call LoadPowerOff(Combo30.SelectedIndex + 1)
     End Sub

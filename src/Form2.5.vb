@@ -14,11 +14,12 @@ Partial Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Runs each time focus enters TabPage5, so the state list is rebuilt and its selection reset
+    ''' Runs each time TabPage5 is chosen, so the state list is rebuilt and its selection reset
     ''' to the first entry, which drops any earlier pick. LoadRegister is called before the list is
     ''' touched.
     ''' </summary>
-    Private Sub TabPage5_Enter(sender As Object, e As EventArgs) Handles TabPage5.Enter
+    Private Sub TabPage5_Enter(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
+        If TabControl1.SelectedTab IsNot TabPage5 Then Exit Sub
         Call LoadRegister()
         '获取省份
         state.Items.Clear()
@@ -69,10 +70,11 @@ Partial Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Re-evaluated on every entry into TabPage6, so new values in Module1.Schoolname or
-    ''' Module1.Serialno take effect the next time the tab is entered.
+    ''' Re-evaluated each time TabPage6 is chosen, so new values in Module1.Schoolname or
+    ''' Module1.Serialno take effect the next time the tab is chosen.
     ''' </summary>
-    Private Sub TabPage6_Enter(sender As Object, e As EventArgs) Handles TabPage6.Enter
+    Private Sub TabPage6_Enter(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
+        If TabControl1.SelectedTab IsNot TabPage6 Then Exit Sub
         Dim FSchoolname As String
         Dim FSerialno As String
 

@@ -85,7 +85,7 @@ Public Class RulesTests
     Public Sub BellRefusesMissingFieldsAndDuplicates()
         Ui.Run(Sub()
                    Dim f As Form2 = SettingsWindowTests.Opened()
-                   Ui.Raise(f.TabPage2, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage2
                    Ui.Click(f.Command8)
                    Ui.Click(f.Command7)
                    f.Combo3.SelectedIndex = 0
@@ -102,7 +102,7 @@ Public Class RulesTests
     Public Sub PlanCopyRefusesTheSamePlanAndAnEmptySource()
         Ui.Run(Sub()
                    Dim f As Form2 = SettingsWindowTests.Opened()
-                   Ui.Raise(f.TabPage2, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage2
                    f.Combo32.SelectedIndex = 0
                    Ui.Click(f.Command17)
                    f.Combo31.SelectedIndex = 4
@@ -116,7 +116,7 @@ Public Class RulesTests
     Public Sub QuickButtonsRefuseAMissingRingAndABlankCaption()
         Ui.Run(Sub()
                    Dim f As Form2 = SettingsWindowTests.Opened()
-                   Ui.Raise(f.TabPage3, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage3
                    f.Combo12.SelectedIndex = -1
                    Ui.Click(f.Command10)
                    f.Combo12.SelectedIndex = 0

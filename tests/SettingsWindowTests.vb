@@ -48,7 +48,7 @@ Public Class SettingsWindowTests
     Public Sub J20_BellsAreListedLoadedChangedAddedAndDeleted()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage2, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage2
                    Assert.Equal({"08:00 上课铃", "08:45 下课铃", "14:00 上课铃"}, Items(f.List2))
                    f.Combo2.SelectedIndex = 1
                    Assert.Equal({"08:00 上课铃", "08:45 下课铃", "10:00 广播体操", "14:00 上课铃"}, Items(f.List2))
@@ -79,7 +79,7 @@ Public Class SettingsWindowTests
         Ui.Run(Sub()
                    Ui.Sql(Ui.Bell & "(1,'07','00',0,0,0,3);")
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage2, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage2
                    f.Combo32.SelectedIndex = 2
                    Ui.Reply = DialogResult.No
                    Ui.Click(f.Command17)
@@ -96,7 +96,7 @@ Public Class SettingsWindowTests
     Public Sub J22_QuickButtonsAreSavedOntoTheMainWindow()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage3, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage3
                    Assert.Equal({"上课铃", "上课铃"}, {f.Text3.Text, f.Combo10.Text})
                    f.Text3.Text = "早读"
                    f.Combo10.SelectedIndex = 2
@@ -112,7 +112,7 @@ Public Class SettingsWindowTests
     Public Sub J23_PowerOffTimesFollowThePlanChosen()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage4, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage4
                    Assert.Equal({"17", "30", "False"}, {f.Combo21.Text, f.Combo20.Text, f.Check1.Checked.ToString()})
                    f.Check1.Checked = True
                    f.Combo21.SelectedIndex = 12
@@ -128,7 +128,8 @@ Public Class SettingsWindowTests
                    Assert.Equal("12", f.Combo21.Text)
                    f.Combo30.SelectedIndex = 1
                    Assert.Equal("06", f.Combo21.Text)
-                   Ui.Raise(f.TabPage4, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage1
+                   f.TabControl1.SelectedTab = f.TabPage4
                    Assert.Equal("06", f.Combo21.Text)
                End Sub)
     End Sub
@@ -137,7 +138,7 @@ Public Class SettingsWindowTests
     Public Sub J24_RegistrationShowsUnlocksAndRefusesAWrongSerial()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage5, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage5
                    Assert.Equal({Schoolname, Serialno, "重新注册"}, {f.Text13.Text, f.Text14.Text, f.Command15.Text})
                    Assert.False(f.Text13.Enabled)
                    Assert.Equal("上海", f.city.Text)
@@ -160,7 +161,7 @@ Public Class SettingsWindowTests
         Ui.Run(Sub()
                    Softver = "V3"
                    Dim f As Form2 = Opened()
-                   Ui.Raise(f.TabPage6, "OnEnter")
+                   f.TabControl1.SelectedTab = f.TabPage6
                    Assert.Contains("软件版本：V3", f.Label45.Text)
                    Assert.Throws(Of IO.FileNotFoundException)(Sub() Ui.Click(f.Command18))
                End Sub)
@@ -177,6 +178,29 @@ Public Class SettingsWindowTests
                        Assert.True(MainWindow.Visible)
                        Assert.True(f.IsDisposed)
                    Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditsOnAChosenTabSurviveFocusMovesInsideIt()
+        Ui.Run(Sub()
+                   Dim f As Form2 = Opened()
+                   f.TabControl1.SelectedTab = f.TabPage2
+                   f.Combo3.SelectedIndex = 2
+                   f.Combo4.Focus()
+                   Assert.Equal("广播体操", f.Combo3.Text)
+                   f.TabControl1.SelectedTab = f.TabPage3
+                   f.Text3.Text = "早读"
+                   f.Combo10.Focus()
+                   Assert.Equal("早读", f.Text3.Text)
+                   f.TabControl1.SelectedTab = f.TabPage4
+                   f.Check1.Checked = True
+                   f.Check2.Focus()
+                   Assert.True(f.Check1.Checked)
+                   f.TabControl1.SelectedTab = f.TabPage5
+                   Ui.Click(f.Command15)
+                   f.Text13.Focus()
+                   Assert.True(f.Text13.Enabled)
                End Sub)
     End Sub
 End Class

@@ -215,7 +215,7 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Raises a control's event through its On method, e.g. OnEnter for a tab page.
+    ''' Raises a control's event through its On method, e.g. OnClick.
     ''' </summary>
     Friend Sub Raise(ByVal c As Control, ByVal method As String)
         Unwrapped(GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance), c, {EventArgs.Empty})
