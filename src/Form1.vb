@@ -126,8 +126,9 @@ Public Class Form1
             ' "data/b0", which Windows takes too, can be appended directly.
             Fullpath = Application.StartupPath & IO.Path.DirectorySeparatorChar
         End If
-        ' AutoRing is the flag PictureBox1_Click flips. MoveEnable 1 allows window dragging.
-        AutoRing = 1
+        ' AutoRing is the flag PictureBox1_Click flips; 0 is automatic mode, in which the program
+        ' starts with the Ring timer on. MoveEnable 1 allows window dragging.
+        AutoRing = 0
         MoveEnable = 1
         ErrOpenBase = 0
         Syserror = 0
@@ -549,10 +550,10 @@ Public Class Form1
         rs = New ADODB.Recordset
         Select Case temp3
             Case 0
-                ' For Weather 0, only rows with weather 0. The inner query keeps hours from now
+                ' For Weather 0, rows of every weather mode. The inner query keeps hours from now
                 ' on; the outer one drops rows in the current hour at or before the current
                 ' minute. At 10:15, 10:15 and 9:50 are out, and 10:16 comes before 11:00.
-                Sqlstr = "select top 1 * from ( select * from schedule where project=" & temp1 & " and ( dayoftheweek=" & temp2 & " or dayoftheweek=0) and weather=0 and int(starthour)>=" & Hour(Now) & _
+                Sqlstr = "select top 1 * from ( select * from schedule where project=" & temp1 & " and ( dayoftheweek=" & temp2 & " or dayoftheweek=0) and int(starthour)>=" & Hour(Now) & _
                         ") where not (int(starthour)=hour(now()) and int(startminute)<= minute(now())) order by int(starthour),int(startminute)"
             ' For Weather 1, rows whose weather is not 1, filtered by the same time rule as the
             ' case above.
@@ -805,11 +806,11 @@ L0:     ClickButton = 1
             Else
                 Label18.Text = Label18.Text & "　关机：" & Trim(Str(Offhour)) & "时0" & Trim(Str(Offminute)) & "分"
             End If
-        End If
-        ' At second 0 of the shutdown minute, PowerOff forces the machine off through DoExitWin.
-        If Now.Hour = Offhour And Now.Minute = Offminute And Now.Second = 0 Then
-            Label18.Text = "正在关机……"
-            PowerOff()
+            ' At second 0 of the shutdown minute, PowerOff forces the machine off through DoExitWin.
+            If Now.Hour = Offhour And Now.Minute = Offminute And Now.Second = 0 Then
+                Label18.Text = "正在关机……"
+                PowerOff()
+            End If
         End If
     End Sub
     ''' <summary>

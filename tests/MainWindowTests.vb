@@ -37,7 +37,7 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Ui.Behind()
                    Dim at As Date = Now.AddMinutes(1)
-                   Ui.Sql("delete from schedule; " & Ui.Bell & "(2,'" & at.ToString("HH") & "','" & at.ToString("mm") & "',0,2,0,1), (3,'23','59',0,0,0,1);")
+                   Ui.Sql("delete from schedule; " & Ui.Bell & "(2,'" & at.ToString("HH") & "','" & at.ToString("mm") & "',0,2,1,1), (3,'23','59',0,0,0,1);")
                    Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, 0S)
                    Tick()
                    Assert.Equal("下次闹铃：" & at.Hour & "时" & at.ToString("mm") & "分", MainWindow.Label18.Text)
@@ -60,15 +60,18 @@ Public Class MainWindowTests
     Public Sub J04_ModeButtonSwitchesTheRingTimer()
         Ui.Run(Sub()
                    Ui.Behind()
-                   AutoRing = 1
+                   ' The program starts in automatic mode: Form1_Load's AutoRing and the designer's Ring.
+                   AutoRing = 0
+                   MainWindow.Ring.Enabled = True
                    MainWindow.PictureBox1.Image = Nothing
-                   Ui.Click(MainWindow.PictureBox1)
-                   Assert.True(MainWindow.Ring.Enabled)
-                   Assert.Equal("自动闹铃模式打开！", MainWindow.Label17.Text)
-                   Assert.NotNull(MainWindow.PictureBox1.Image)
                    Ui.Click(MainWindow.PictureBox1)
                    Assert.False(MainWindow.Ring.Enabled)
                    Assert.Equal("手动模式启用，所有闹铃停止！", MainWindow.Label17.Text)
+                   Assert.NotNull(MainWindow.PictureBox1.Image)
+                   Ui.Click(MainWindow.PictureBox1)
+                   Assert.True(MainWindow.Ring.Enabled)
+                   Assert.Equal("自动闹铃模式打开！", MainWindow.Label17.Text)
+                   MainWindow.Ring.Enabled = False
                End Sub)
     End Sub
 
@@ -290,11 +293,22 @@ Public Class MainWindowTests
     Public Sub J17_PowerOffTimeIsShownAndReachesTheWindowsApi()
         Ui.Run(Sub()
                    Ui.Behind()
-                   Ui.Sql("update poweroff set offhour='23', offminute='59', inuse=1 where project=1;")
+                   Dim at As Date = Now.AddMinutes(1)
+                   Ui.Sql("update poweroff set offhour='" & at.ToString("HH") & "', offminute='" & at.ToString("mm") & "', inuse=1 where project=1;")
                    Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, 0S)
                    Tick()
-                   Assert.EndsWith("　关机：23时59分", MainWindow.Label18.Text)
+                   Assert.EndsWith("　关机：" & at.Hour & "时" & at.ToString("mm") & "分", MainWindow.Label18.Text)
                    Assert.ThrowsAny(Of TypeLoadException)(Sub() Form1.PowerOff())
+                   ' A power-off time switched off in the settings window is no longer acted on.
+                   Ui.Sql("update poweroff set inuse=0;")
+                   ChangeSet = 1
+                   Tick()
+                   Assert.DoesNotContain("关机", MainWindow.Label18.Text)
+                   Do Until Now.Minute = at.Minute AndAlso Now.Second = 0
+                       Threading.Thread.Sleep(50)
+                   Loop
+                   Tick()
+                   Assert.DoesNotContain("关机", MainWindow.Label18.Text)
                End Sub)
     End Sub
 

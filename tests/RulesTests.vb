@@ -28,10 +28,10 @@ Public Class RulesTests
                           "(1,'23','51',0,0,1,1), (1,'23','52',0,0,0,2), (1,'" & soon.ToString("HH") & "','" & soon.ToString("mm") & "'," & MyDay & ",0,0,1);")
                    Assert.Equal(soon.Hour & ":" & soon.Minute, NextBell(0))
                    Ui.Sql("delete from schedule where starthour<>'23';")
-                   ' A bell marked to stop in bad weather (weather 1) is taken in neither mode.
-                   Assert.Equal("23:59", NextBell(0))
+                   ' A bell marked to stop in bad weather (weather 1) is taken in good weather only.
+                   Assert.Equal("23:51", NextBell(0))
                    Assert.Equal("23:59", NextBell(1))
-                   Ui.Sql("delete from schedule where startminute='59';")
+                   Ui.Sql("delete from schedule where startminute in ('51','59');")
                    Assert.Equal("none", NextBell(0))
                End Sub)
     End Sub
