@@ -7,6 +7,16 @@ Public Class MainWindowTests
         Ui.Invoke(MainWindow, "Ring_Tick", Nothing, EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' Ticks at second 0 of the minute of at, the moment Ring_Tick rings a bell or powers off.
+    ''' </summary>
+    Private Shared Sub TickAt(ByVal at As Date)
+        Do Until Now.Minute = at.Minute AndAlso Now.Second = 0
+            Threading.Thread.Sleep(50)
+        Loop
+        Tick()
+    End Sub
+
     <Fact>
     Public Sub J01_StartMakesTheDefaultInstanceMainAndStopsAtTheSerialCheck()
         Ui.Run(Sub()
@@ -41,10 +51,7 @@ Public Class MainWindowTests
                    Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, 0S)
                    Tick()
                    Assert.Equal("下次闹铃：" & at.Hour & "时" & at.ToString("mm") & "分", MainWindow.Label18.Text)
-                   Do Until Now.Minute = at.Minute AndAlso Now.Second = 0
-                       Threading.Thread.Sleep(50)
-                   Loop
-                   Tick()
+                   TickAt(at)
                    Assert.Equal("Playing 1/3: bell2.wav", MainWindow.Player.Text)
                    Assert.Equal(59S, Auto3)
                    ' The settings window asks for a reload through ChangeSet.
@@ -304,10 +311,7 @@ Public Class MainWindowTests
                    ChangeSet = 1
                    Tick()
                    Assert.DoesNotContain("关机", MainWindow.Label18.Text)
-                   Do Until Now.Minute = at.Minute AndAlso Now.Second = 0
-                       Threading.Thread.Sleep(50)
-                   Loop
-                   Tick()
+                   TickAt(at)
                    Assert.DoesNotContain("关机", MainWindow.Label18.Text)
                End Sub)
     End Sub
