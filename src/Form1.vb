@@ -961,7 +961,8 @@ L1:     Label17.Text = "联网不成功，启动良好天气模式！"
         Next
         MsgBox("保存列表成功！")
         Exit Sub
-L0:     MsgBox("保存列表失败，请稍后再试！")
+L0:     CloseDataBase2()
+        MsgBox("保存列表失败，请稍后再试！")
     End Sub
 #End Region
 #Region "播放播放列表"

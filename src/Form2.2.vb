@@ -35,6 +35,7 @@ Partial Public Class Form2
         ChangeSet = 1
         Exit Sub
 wrong:
+        CloseDataBase()
         MsgBox("自动关机时间保存失败，请稍后再试！")
     End Sub
     ''' <summary>
@@ -206,6 +207,7 @@ wrong:
         GetShortCutSong()
         Exit Sub
 wrong:
+        CloseDataBase()
         MsgBox("快捷按钮修改失败，请稍后再试！")
     End Sub
 
@@ -243,6 +245,7 @@ wrong:
         Combo8.SelectedIndex = Combo1.SelectedIndex
         Exit Sub
 wrong:
+        CloseDataBase()
         MsgBox("出现异常错误，请稍后再试！")
     End Sub
 
@@ -274,10 +277,12 @@ wrong:
         rs = Nothing
         CloseDataBase()
         Combo8.SelectedIndex = Combo1.SelectedIndex
+        ' The editor's weekday combo follows the listed weekday, as it does after a failure.
+        Combo7.SelectedIndex = Combo2.SelectedIndex
         Exit Sub
 wrong:
+        CloseDataBase()
         MsgBox("出现异常错误，请稍后再试！")
-        ' Only on failure is the editor's weekday combo aligned with the listed weekday.
         Combo7.SelectedIndex = Combo2.SelectedIndex
     End Sub
 
@@ -322,7 +327,7 @@ wrong:
         ' Here the plan is passed zero-based, unlike the project values written to the table.
         Resetring(Combo1.SelectedIndex)
         Command7.Text = "应　用"
-        Xiugai = 0
+        Xiugai2 = 0
     End Sub
 
     ''' <summary>

@@ -15,7 +15,7 @@ Partial Public Class Form2
         End If
         If MsgBox("复制方案将使目标方案原有设置被覆盖且不能恢复，确定要这样吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The error handler covers only the confirmed path. A failure while opening, deleting
-            ' or inserting jumps to err1, which shows a message and nothing else.
+            ' or inserting jumps to err1, which closes the connection and shows a message.
             On Error GoTo err1
             rs = New ADODB.Recordset
             ' Source rows are read sorted by start hour, then minute, so the target rows are
@@ -27,6 +27,7 @@ Partial Public Class Form2
             ' wipes the target plan.
             If rs.EOF Then
                 MsgBox("源方案没有任何闹铃设置，复制操作取消！")
+                Call CloseDataBase()
                 Exit Sub
             End If
             ' All existing target rows go first. The delete and each insert are separate Execute
@@ -49,7 +50,8 @@ Partial Public Class Form2
             Call CloseDataBase()
             MsgBox("方案复制成功！")
             Exit Sub
-err1:       MsgBox("方案复制失败，请稍后再试！")
+err1:       Call CloseDataBase()
+            MsgBox("方案复制失败，请稍后再试！")
         End If
     End Sub
 
@@ -121,8 +123,10 @@ err1:       MsgBox("方案复制失败，请稍后再试！")
                 If rs1.State = 1 Then rs1.Close()
                 rs1 = Nothing
 
+                Call CloseDataBase()
                 Exit Sub
             End If
+            If rs1.State = 1 Then rs1.Close()
             ' The insert runs through Recordset.Open. An action query returns no open recordset,
             ' which is why State is tested before Close.
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
@@ -154,7 +158,8 @@ err1:       MsgBox("方案复制失败，请稍后再试！")
         Call Resetring(Combo1.SelectedIndex)
         ChangeSet = 1
         Exit Sub
-err1:   MsgBox("操作失败，请稍后再试！")
+err1:   Call CloseDataBase()
+        MsgBox("操作失败，请稍后再试！")
     End Sub
 
     ''' <summary>
@@ -219,6 +224,7 @@ err1:   MsgBox("操作失败，请稍后再试！")
 
                 If rs1.State = 1 Then rs1.Close()
                 rs1 = Nothing
+                Call CloseDataBase()
                 Exit Sub
             End If
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
@@ -243,7 +249,8 @@ err1:   MsgBox("操作失败，请稍后再试！")
         ' Runs after either successful path, so List1 shows the added or renamed ring.
         Call Loadfilelist()
         Exit Sub
-L1:     MsgBox("铃声操作失败，请稍后再试！")
+L1:     Call CloseDataBase()
+        MsgBox("铃声操作失败，请稍后再试！")
     End Sub
 
     ''' <summary>
@@ -301,7 +308,8 @@ L1:     MsgBox("铃声操作失败，请稍后再试！")
         rs2 = Nothing
         Call CloseDataBase2()
         Exit Function
-err1:   GetFileUrl = ""
+err1:   Call CloseDataBase2()
+        GetFileUrl = ""
         Exit Function
     End Function
 

@@ -357,6 +357,7 @@ err1:
         ChangeLink = True
         Exit Function
 walao:
+        CloseDataBase()
         ChangeLink = False
     End Function
 
@@ -371,6 +372,7 @@ walao:
         CloseDataBase()
         Return Cno
 walao:
+        CloseDataBase()
         Return 0
     End Function
 
@@ -381,6 +383,7 @@ walao:
         On Error GoTo err2
         OpenDataBase()
         If filestr = "" Then
+            CloseDataBase()
             Return 0
         End If
 
@@ -390,6 +393,7 @@ walao:
         Return 1
 
 err2:
+        CloseDataBase()
         Return 0
     End Function
 
@@ -447,6 +451,7 @@ err2:
             ringid = rs2.Fields("id").Value
         End If
         If rs2.State = ADODB.ObjectStateEnum.adStateOpen Then rs2.Close()
+        CloseDataBase2()
         ' Hour and minute are compared as text, so 8 and 08 do not match.
         Sqlstr2 = "select top 1 * from schedule where ringfile=" & ringid & " and starthour='" & Replace(temp2(0), "'", "''") & "' and startminute='" & Replace(temp2(1), "'", "''") & "' and project=" & temppro
         OpenDataBase2()

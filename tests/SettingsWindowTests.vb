@@ -70,7 +70,12 @@ Public Class SettingsWindowTests
                    Ui.Click(f.Command9)
                    Assert.DoesNotContain("09:15 上课铃", Items(f.List2))
                    Assert.Equal("0", Ui.Value("select count(*) from schedule where starthour='09'"))
-                   Assert.Equal({"闹铃修改成功！", "新增闹铃成功！", "删除闹铃设置不可恢复，确定要删除吗？"}, Ui.Said)
+                   f.Combo3.SelectedIndex = 1
+                   f.Combo4.SelectedIndex = 9
+                   f.Combo5.SelectedIndex = 20
+                   Ui.Click(f.Command7)
+                   Assert.Contains("09:20 下课铃", Items(f.List2))
+                   Assert.Equal({"闹铃修改成功！", "新增闹铃成功！", "删除闹铃设置不可恢复，确定要删除吗？", "新增闹铃成功！"}, Ui.Said)
                End Sub)
     End Sub
 
