@@ -575,7 +575,7 @@ Public Class Form1
         Else
             FunctionReturnValue = 0
         End If
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         ' The weekday comes from the clock, not from temp2, so the weekday combo does not change
         ' shutdown. Only rows with inuse=1 at a time still ahead are taken, by the same hour and
         ' minute rule as the bells.
@@ -588,7 +588,7 @@ Public Class Form1
         Else
             IsPowerOff = 0
         End If
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         ' Both queries share rs and conn; the connection is closed after the second one.
         rs = Nothing
         CloseDataBase()
@@ -625,7 +625,7 @@ Public Class Form1
         rs.MoveNext()
         Label15.Text = rs.Fields("caption").Value
         rs.MoveNext()
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         CloseDataBase()
     End Sub

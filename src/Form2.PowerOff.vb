@@ -725,9 +725,9 @@ Partial Public Class Form2
             Combo35.SelectedIndex = Int(rs2.Fields("offhour").Value)
             Combo36.SelectedIndex = Int(rs2.Fields("offminute").Value)
         End If
-        ' The value 1 is ADO's open state, so Close is called only on a recordset that is actually
-        ' open. This check runs whether or not any rows were found.
-        If rs2.State = 1 Then rs2.Close()
+        ' Close is called only on a recordset that is actually open. This check runs whether or
+        ' not any rows were found.
+        If rs2.State = ADODB.ObjectStateEnum.adStateOpen Then rs2.Close()
         ' Setting rs2 to Nothing drops the form's reference to the recordset, so the next call
         ' starts from a fresh object.
         rs2 = Nothing

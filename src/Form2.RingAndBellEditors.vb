@@ -45,7 +45,7 @@ Partial Public Class Form2
                     Exit Do
                 End If
             Loop
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
             Call CloseDataBase()
             MsgBox("方案复制成功！")
@@ -120,19 +120,19 @@ err1:       Call CloseDataBase()
             If Not rs1.EOF Then
                 MsgBox("已经存在同样的闹铃，请使用修改功能！")
                 List2.Focus()
-                If rs1.State = 1 Then rs1.Close()
+                If rs1.State = ObjectStateEnum.adStateOpen Then rs1.Close()
                 rs1 = Nothing
 
                 Call CloseDataBase()
                 Exit Sub
             End If
-            If rs1.State = 1 Then rs1.Close()
+            If rs1.State = ObjectStateEnum.adStateOpen Then rs1.Close()
             ' The insert runs through Recordset.Open. An action query returns no open recordset,
             ' which is why State is tested before Close.
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
             MsgBox("新增闹铃成功！")
 
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
             Call CloseDataBase()
         Else
@@ -145,7 +145,7 @@ err1:       Call CloseDataBase()
             Call OpenDataBase()
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
             MsgBox("闹铃修改成功！")
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
             Call CloseDataBase()
             ' Returning to insert mode means the next save adds a new alarm unless another one is
@@ -222,14 +222,14 @@ err1:   Call CloseDataBase()
                 MsgBox("存在同名铃声，请使用修改功能或改名！")
                 Text1.Focus()
 
-                If rs1.State = 1 Then rs1.Close()
+                If rs1.State = ObjectStateEnum.adStateOpen Then rs1.Close()
                 rs1 = Nothing
                 Call CloseDataBase()
                 Exit Sub
             End If
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
             MsgBox("新增铃声成功！")
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
             Call CloseDataBase()
         Else
@@ -241,7 +241,7 @@ err1:   Call CloseDataBase()
             Call OpenDataBase()
             rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
             MsgBox("铃声修改成功！")
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             rs = Nothing
             Call CloseDataBase()
             Oldname = Text1.Text
@@ -271,7 +271,7 @@ L1:     Call CloseDataBase()
                 Exit Do
             End If
         Loop
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Call CloseDataBase()
     End Sub
@@ -304,7 +304,7 @@ L1:     Call CloseDataBase()
         Else
             GetFileUrl = ""
         End If
-        If rs2.State = 1 Then rs2.Close()
+        If rs2.State = ObjectStateEnum.adStateOpen Then rs2.Close()
         rs2 = Nothing
         Call CloseDataBase2()
         Exit Function
@@ -330,7 +330,7 @@ err1:   Call CloseDataBase2()
         Sqlstr = "delete from ringfile where ringname='" & Replace(List1.Text, "'", "''") & "'"
         Call OpenDataBase()
         rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Call CloseDataBase()
         Call Loadfilelist()
@@ -419,7 +419,7 @@ err1:
 
         ' The same Recordset object is closed and reopened for the shortcut query on the
         ' still-open connection.
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         Sqlstr = "select * from shortcut order by id"
         rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockUnspecified)
         Text3.Text = rs.Fields("caption").Value
@@ -454,7 +454,7 @@ err1:
         rs.MoveNext()
         Text12.Text = rs.Fields("caption").Value
         Combo19.SelectedIndex = Combo19.Items.IndexOf(GetRingName(rs.Fields("ringfile").Value))
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Call CloseDataBase()
     End Sub

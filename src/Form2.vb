@@ -26,9 +26,8 @@ Partial Public Class Form2
         Sqlstr = "select * from ringfile order by id"
         Call OpenDataBase()
         ' The shared rs and conn are reused here and again for the schedule query, so each query
-        ' is opened, read and closed before the next one starts; cursor type 3 is ADO's static
-        ' cursor.
-        rs.Open(Sqlstr, conn, 3)
+        ' is opened, read and closed before the next one starts.
+        rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic)
         Combo3.Items.Clear()
         Do While rs.EOF = False
             ' Ring names are added in ringfile id order, so a Combo3 index is a position in that
@@ -236,7 +235,7 @@ Partial Public Class Form2
         ' every-day rows.
         Sqlstr = "select * from schedule where project=" & Combo1.SelectedIndex + 1 & " and (dayoftheweek=" & Combo2.SelectedIndex & " or dayoftheweek=0) order by starthour,startminute"
         Call OpenDataBase()
-        rs.Open(Sqlstr, conn, 3)
+        rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic)
         List2.Items.Clear()
         Do While rs.EOF = False
             ' Each entry is the stored hour and minute joined by a colon, followed by the ring
