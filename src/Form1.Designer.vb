@@ -27,7 +27,7 @@ Partial Class Form1
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.Winmini = New System.Windows.Forms.Label()
         Me.winclose1 = New System.Windows.Forms.Label()
-        Me.wincloase2 = New System.Windows.Forms.Label()
+        Me.winclose2 = New System.Windows.Forms.Label()
         Me.aboutme = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -111,13 +111,13 @@ Partial Class Form1
         Me.winclose1.Size = New System.Drawing.Size(20, 18)
         Me.winclose1.TabIndex = 1
         '
-        'wincloase2
+        'winclose2
         '
-        Me.wincloase2.BackColor = System.Drawing.Color.Transparent
-        Me.wincloase2.Location = New System.Drawing.Point(511, 437)
-        Me.wincloase2.Name = "wincloase2"
-        Me.wincloase2.Size = New System.Drawing.Size(117, 27)
-        Me.wincloase2.TabIndex = 2
+        Me.winclose2.BackColor = System.Drawing.Color.Transparent
+        Me.winclose2.Location = New System.Drawing.Point(511, 437)
+        Me.winclose2.Name = "winclose2"
+        Me.winclose2.Size = New System.Drawing.Size(117, 27)
+        Me.winclose2.TabIndex = 2
         '
         'aboutme
         '
@@ -674,7 +674,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.aboutme)
-        Me.Controls.Add(Me.wincloase2)
+        Me.Controls.Add(Me.winclose2)
         Me.Controls.Add(Me.winclose1)
         Me.Controls.Add(Me.Winmini)
         Me.Controls.Add(Me.Player)
@@ -703,7 +703,7 @@ Partial Class Form1
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
     Friend WithEvents Winmini As System.Windows.Forms.Label
     Friend WithEvents winclose1 As System.Windows.Forms.Label
-    Friend WithEvents wincloase2 As System.Windows.Forms.Label
+    Friend WithEvents winclose2 As System.Windows.Forms.Label
     Friend WithEvents aboutme As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label

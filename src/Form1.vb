@@ -296,7 +296,7 @@ Public Class Form1
         Me.Close()
         End
     End Sub
-    Private Sub winclose2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wincloase2.Click
+    Private Sub winclose2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles winclose2.Click
         If MsgBox("退出软件将无法继续响铃，你确定要退出本程序吗？", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub
         End If
@@ -496,17 +496,17 @@ Public Class Form1
         If ListBox1.SelectedIndex < 0 Then Exit Sub
 
         Dim i As Int16
-        Dim stemp = New Object
+        Dim item = New Object
 
         With ListBox1
             i = .SelectedIndex
-            stemp = .SelectedItem
+            item = .SelectedItem
             ' The top item cannot move up. Otherwise the item is taken out and reinserted one slot
             ' higher, for example index 3 to 2, and re-selected so repeated clicks keep moving it.
             If i > 0 Then
                 .Items.RemoveAt(.SelectedIndex)
-                .Items.Insert(i - 1, stemp)
-                .SelectedItem = stemp
+                .Items.Insert(i - 1, item)
+                .SelectedItem = item
             End If
         End With
     End Sub
@@ -515,16 +515,16 @@ Public Class Form1
         If ListBox1.SelectedIndex < 0 Then Exit Sub
 
         Dim i As Int16
-        Dim stemp = New Object
+        Dim item = New Object
 
         With ListBox1
             i = .SelectedIndex
-            stemp = .SelectedItem
+            item = .SelectedItem
             ' The last item cannot move down; the rest works like Button3 in the other direction.
             If i < .Items.Count - 1 Then
                 .Items.RemoveAt(.SelectedIndex)
-                .Items.Insert(i + 1, stemp)
-                .SelectedItem = stemp
+                .Items.Insert(i + 1, item)
+                .SelectedItem = item
             End If
         End With
     End Sub
@@ -540,46 +540,47 @@ Public Class Form1
 #End Region
 #Region "加载自动铃声"
     ''' <summary>
-    ''' Finds the next bell and the next shutdown. It sets Auto1, Auto2, Auto3 and RingTimes from
-    ''' the first schedule row for the plan, for the weekday or for every day (0), and for the
-    ''' weather. It sets IsPowerOff, Offhour and Offminute from the poweroff table. It returns 1 if
-    ''' a bell remains today and 0 if not; callers store this in Auto, which Ring_Tick reads.
+    ''' Finds the next bell and the next shutdown. It sets NextRingId, NextHour, NextMinute and
+    ''' RingTimes from the first schedule row for the plan, for the weekday or for every day (0),
+    ''' and for the weather. It sets IsPowerOff, Offhour and Offminute from the poweroff table. It
+    ''' returns 1 if a bell remains today and 0 if not; callers store this in Auto, which Ring_Tick
+    ''' reads.
     ''' </summary>
-    Private Function LoadAutoRing(ByVal temp1 As Int16, ByVal temp2 As Int16, ByVal temp3 As Int16) As Int16
+    Private Function LoadAutoRing(ByVal plan As Int16, ByVal dayNumber As Int16, ByVal weatherMode As Int16) As Int16
         Dim FunctionReturnValue As Int16
         rs = New ADODB.Recordset
-        Select Case temp3
+        Select Case weatherMode
             Case 0
                 ' For Weather 0, rows of every weather mode. The inner query keeps hours from now
                 ' on; the outer one drops rows in the current hour at or before the current
                 ' minute. At 10:15, 10:15 and 9:50 are out, and 10:16 comes before 11:00.
-                Sqlstr = "select top 1 * from ( select * from schedule where project=" & temp1 & " and ( dayoftheweek=" & temp2 & " or dayoftheweek=0) and int(starthour)>=" & Hour(Now) & _
+                Sqlstr = "select top 1 * from ( select * from schedule where project=" & plan & " and ( dayoftheweek=" & dayNumber & " or dayoftheweek=0) and int(starthour)>=" & Hour(Now) & _
                         ") where not (int(starthour)=hour(now()) and int(startminute)<= minute(now())) order by int(starthour),int(startminute)"
             ' For Weather 1, rows whose weather is not 1, filtered by the same time rule as the
             ' case above.
             Case 1
-                Sqlstr = "select top 1 * from ( select * from schedule where project=" & temp1 & " and ( dayoftheweek=" & temp2 & " or dayoftheweek=0) and weather<>1 and int(starthour)>=" & Hour(Now) & _
+                Sqlstr = "select top 1 * from ( select * from schedule where project=" & plan & " and ( dayoftheweek=" & dayNumber & " or dayoftheweek=0) and weather<>1 and int(starthour)>=" & Hour(Now) & _
                         ") where not (int(starthour)=hour(now()) and int(startminute)<= minute(now())) order by int(starthour),int(startminute)"
 
         End Select
         OpenDataBase()
         rs.Open(Sqlstr, conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
-        ' EOF means no bell is left today; the Auto fields then keep their old values, but Auto
-        ' becomes 0 and Ring_Tick ignores them.
+        ' EOF means no bell is left today; NextRingId, NextHour and NextMinute then keep their old
+        ' values, but Auto becomes 0 and Ring_Tick ignores them.
         If rs.EOF = False Then
             FunctionReturnValue = 1
-            Auto1 = Int(rs.Fields("ringfile").Value)
-            Auto2 = Int(rs.Fields("starthour").Value)
-            Auto3 = Int(rs.Fields("startminute").Value)
+            NextRingId = Int(rs.Fields("ringfile").Value)
+            NextHour = Int(rs.Fields("starthour").Value)
+            NextMinute = Int(rs.Fields("startminute").Value)
             RingTimes = Int(rs.Fields("times").Value)
         Else
             FunctionReturnValue = 0
         End If
         If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
-        ' The weekday comes from the clock, not from temp2, so the weekday combo does not change
+        ' The weekday comes from the clock, not from dayNumber, so the weekday combo does not change
         ' shutdown. Only rows with inuse=1 at a time still ahead are taken, by the same hour and
         ' minute rule as the bells.
-        Sqlstr = "select top 1 * from ( select * from poweroff where project=" & temp1 & " and dayoftheweek=" & Weekday(Now, FirstDayOfWeek.Monday) & " and int(offhour)>=" & Now.Hour & " and inuse=1) where not (int(offhour)=hour(now()) and int(offminute)<= minute(now()))"
+        Sqlstr = "select top 1 * from ( select * from poweroff where project=" & plan & " and dayoftheweek=" & Weekday(Now, FirstDayOfWeek.Monday) & " and int(offhour)>=" & Now.Hour & " and inuse=1) where not (int(offhour)=hour(now()) and int(offminute)<= minute(now()))"
         rs.Open(Sqlstr, conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockUnspecified)
         If rs.EOF = False Then
             IsPowerOff = 1
@@ -657,7 +658,7 @@ Public Class Form1
     ''' fixed marker text counts as a failure.
     ''' </summary>
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
-        Dim strtemp1, strtemp2 As String
+        Dim pageText, timeText As String
 
         If InStr(WebBrowser1.Document.Body.InnerText, "陕西天文台") = 0 Then
             Label17.Text = "网络对时失败，请稍后再试！"
@@ -665,16 +666,16 @@ Public Class Form1
         End If
 
 
-        strtemp1 = WebBrowser1.Document.Body.InnerText
+        pageText = WebBrowser1.Document.Body.InnerText
 
         ' InStr points at the first character of the 7-character label, so +7 lands just after it;
         ' 20 characters are taken and line breaks removed.
-        strtemp2 = Trim(Replace(Mid(strtemp1, InStr(strtemp1, "服务器时间: ") + 7, 20), vbCrLf, ""))
-        strtemp2 = Replace(strtemp2, " ", "")
+        timeText = Trim(Replace(Mid(pageText, InStr(pageText, "服务器时间: ") + 7, 20), vbCrLf, ""))
+        timeText = Replace(timeText, " ", "")
         ' Splits at the last "日": a string like "Y年M月D日hh:mm:ss" gives the time "hh:mm:ss" and the
         ' date "Y年M月D日", which the next three replacements turn into "Y-M-D".
-        Dim timest As String = Strings.Right(strtemp2, Len(strtemp2) - InStrRev(strtemp2, "日"))
-        Dim datest As String = Strings.Left(strtemp2, Len(strtemp2) - Len(timest))
+        Dim timest As String = Strings.Right(timeText, Len(timeText) - InStrRev(timeText, "日"))
+        Dim datest As String = Strings.Left(timeText, Len(timeText) - Len(timest))
         datest = Replace(datest, "年", "-")
         datest = Replace(datest, "月", "-")
         datest = Replace(datest, "日", "")
@@ -762,20 +763,20 @@ L0:     ClickButton = 1
 #Region "铃声控制"
     ''' <summary>
     ''' Runs every 900 ms, so each wall-clock second, including second 0, is seen at least once.
-    ''' Ringing is followed at once by LoadAutoRing, which moves Auto2 and Auto3 to a later minute.
-    ''' A second tick in the same second therefore does not ring again.
+    ''' Ringing is followed at once by LoadAutoRing, which moves NextHour and NextMinute to a later
+    ''' minute. A second tick in the same second therefore does not ring again.
     ''' </summary>
     Private Sub Ring_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ring.Tick
         If Auto = 0 Then
             Label18.Text = "下次闹铃：今天没有了！"
         Else
-            ' Pads the minute to two digits: Auto3 = 5 shows as "时05分".
-            If Len(CStr(Auto3)) = 2 Then
-                Label18.Text = "下次闹铃：" & Auto2 & "时" & Auto3 & "分"
+            ' Pads the minute to two digits: NextMinute = 5 shows as "时05分".
+            If Len(CStr(NextMinute)) = 2 Then
+                Label18.Text = "下次闹铃：" & NextHour & "时" & NextMinute & "分"
             Else
-                Label18.Text = "下次闹铃：" & Auto2 & "时0" & Auto3 & "分"
+                Label18.Text = "下次闹铃：" & NextHour & "时0" & NextMinute & "分"
             End If
-            If Now.Hour = Auto2 And Now.Minute = Auto3 And Now.Second = 0 Then
+            If Now.Hour = NextHour And Now.Minute = NextMinute And Now.Second = 0 Then
                 ' A bell still playing from the previous match is cut off before the new one
                 ' starts.
                 If PlayNow = 1 Then Player.Ctlcontrols.stop() '立即关闭前一次铃声
@@ -783,7 +784,7 @@ L0:     ClickButton = 1
                 OpenRing = 0
                 ' The schedule is reloaded even after a failed play, so the next bell is still
                 ' picked up.
-                If PlayRing(Int(Auto1)) = False Then
+                If PlayRing(Int(NextRingId)) = False Then
                     Label17.Text = "出现错误，铃声未能正常播放！"
                     PlayNow = 0
                     Auto = LoadAutoRing(project, MyDay, Weather)
@@ -842,15 +843,15 @@ L0:     Return False
     ''' overwrite the icons.
     ''' </summary>
     Private Sub WeatherUpdate(ByVal city As String)
-        Dim stemp() As String
+        Dim forecast() As String
         AutoChange = True
         If Check2.Checked = True Then
             On Error GoTo L1
             Dim weatherService As New WeatherWebService
-            stemp = weatherService.getWeatherbyCityName(city)
+            forecast = weatherService.getWeatherbyCityName(city)
             ' "1.gif" becomes "1.dat", naming an image file in the data folder.
-            Weather1 = Trim(Replace(stemp(8), "gif", "dat"))
-            Weather2 = Trim(Replace(stemp(9), "gif", "dat"))
+            Weather1 = Trim(Replace(forecast(8), "gif", "dat"))
+            Weather2 = Trim(Replace(forecast(9), "gif", "dat"))
             If Weather1 = "nothing.dat" Or Weather2 = "nothing.dat" Or Weather1 = "" Or Weather2 = "" Then GoTo L1
             ' Equal icons show one large "a_" image; different ones show an "b_" image for the
             ' first and a plain one for the second.
@@ -870,7 +871,7 @@ L0:     Return False
                 WeatherPic2.Image = System.Drawing.Image.FromFile(Fullpath & "data/" & Weather2)
             End If
             ' The shown text is the part of the seventh item after its last space.
-            WeatherTxt.Text = Strings.Right(stemp(6), Len(stemp(6)) - InStrRev(stemp(6), " "))
+            WeatherTxt.Text = Strings.Right(forecast(6), Len(forecast(6)) - InStrRev(forecast(6), " "))
             If IsNumeric(Replace(Weather1, ".dat", "")) = True And IsNumeric(Replace(Weather2, ".dat", "")) = True Then
                 ' For example, 1.dat and 7.dat give 7 > 2, so bad weather (1); names that are not
                 ' numbers jump to L1.

@@ -10,8 +10,8 @@ Partial Public Class Form2
     ''' shared conn, Recordset rs and Sqlstr, and then calls CloseDataBase. Plan combos are
     ''' zero-based, while the project column is one-based, so code adds 1 when writing and subtracts
     ''' 1 when reading. List2 entries are turned back into schedule ids through GetScheduleId.
-    ''' Command7's caption and Xiugai2 switch between adding a new bell and editing the one selected
-    ''' in List2.
+    ''' Command7's caption and EditingBell switch between adding a new bell and editing the one
+    ''' selected in List2.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Any failing update jumps to the message below, and updates that already ran stay
@@ -41,8 +41,8 @@ wrong:
     ''' <summary>
     ''' Converts the check state into the 1 or 0 stored in the inuse column.
     ''' </summary>
-    Private Function TrueFalse(ByVal inputstr As Boolean) As Int16
-        If inputstr = True Then
+    Private Function TrueFalse(ByVal checked As Boolean) As Int16
+        If checked = True Then
             TrueFalse = 1
         Else
             TrueFalse = 0
@@ -52,8 +52,8 @@ wrong:
     ''' Inverse of TrueFalse, where 1 gives True and any other value, including 0 or -1, gives
     ''' False.
     ''' </summary>
-    Private Function FalseTrue(ByVal inputstr As Int16) As Boolean
-        If inputstr = 1 Then
+    Private Function FalseTrue(ByVal inuse As Int16) As Boolean
+        If inuse = 1 Then
             FalseTrue = True
         Else
             FalseTrue = False
@@ -212,8 +212,8 @@ wrong:
     End Sub
 
     Private Sub Combo1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo1.SelectedIndexChanged
-        ' While LoadNLSZ is set, selection changes do not query the database.
-        If LoadNLSZ Then
+        ' While LoadingBellSettings is set, selection changes do not query the database.
+        If LoadingBellSettings Then
             Exit Sub
         End If
         On Error GoTo wrong
@@ -254,7 +254,7 @@ wrong:
     ''' List2.
     ''' </summary>
     Private Sub Combo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Combo2.SelectedIndexChanged
-        If LoadNLSZ Then
+        If LoadingBellSettings Then
             Exit Sub
         End If
         On Error GoTo wrong
@@ -300,7 +300,7 @@ wrong:
         Combo6.SelectedIndex = 0
         Combo7.SelectedIndex = Combo2.SelectedIndex
         Combo8.SelectedIndex = Combo1.SelectedIndex
-        Xiugai2 = 0
+        EditingBell = 0
     End Sub
 
     Private Sub Command9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command9.Click
@@ -327,7 +327,7 @@ wrong:
         ' Here the plan is passed zero-based, unlike the project values written to the table.
         Resetring(Combo1.SelectedIndex)
         Command7.Text = "应　用"
-        Xiugai2 = 0
+        EditingBell = 0
     End Sub
 
     ''' <summary>
@@ -335,9 +335,9 @@ wrong:
     ''' </summary>
     Private Sub List2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List2.SelectedIndexChanged
         If List2.SelectedIndex = -1 Then Exit Sub
-        ' Switches Command7 and Xiugai2 to edit mode for the chosen bell.
+        ' Switches Command7 and EditingBell to edit mode for the chosen bell.
         Command7.Text = "修　改"
-        Xiugai2 = 1
+        EditingBell = 1
         Dim id As Int16
         id = GetScheduleId(List2.Text, Combo1.SelectedIndex + 1)
         rs = New Recordset

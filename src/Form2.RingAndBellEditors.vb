@@ -57,8 +57,8 @@ err1:       Call CloseDataBase()
 
     ''' <summary>
     ''' Saves an alarm from the edit fields. Seven combos must each have a selection, and the first
-    ''' empty one gets a message and the focus. Xiugai2 chooses the path: 0 inserts a new row, and
-    ''' any other value updates the row picked in List2.
+    ''' empty one gets a message and the focus. EditingBell chooses the path: 0 inserts a new row,
+    ''' and any other value updates the row picked in List2.
     ''' </summary>
     Private Sub Command7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command7.Click
         If Combo3.SelectedIndex = -1 Then
@@ -107,7 +107,7 @@ err1:       Call CloseDataBase()
         ' The insert path first looks for a duplicate: same ring, hour, minute, dayoftheweek and
         ' plan. times and weather are not compared, so two alarms that differ only in those count
         ' as duplicates and the second is refused.
-        If Xiugai2 = 0 Then
+        If EditingBell = 0 Then
             rs = New ADODB.Recordset
             rs1 = New ADODB.Recordset
             ' dayoftheweek, times and weather store the raw combo indexes, while project stores
@@ -150,7 +150,7 @@ err1:       Call CloseDataBase()
             Call CloseDataBase()
             ' Returning to insert mode means the next save adds a new alarm unless another one is
             ' selected for editing.
-            Xiugai2 = 0
+            EditingBell = 0
         End If
         ' The alarm list is reloaded for the plan shown in Combo1, and ChangeSet is set to 1 only
         ' after a successful insert or update. The error path and the duplicate exit skip both
@@ -172,15 +172,15 @@ err1:   Call CloseDataBase()
     End Sub
 
     ''' <summary>
-    ''' Returns the ring editor to add mode. Xiugai=0 makes Command2 insert a new ring rather than
-    ''' update by Oldname.
+    ''' Returns the ring editor to add mode. EditingRing=0 makes Command2 insert a new ring rather
+    ''' than update by Oldname.
     ''' </summary>
     Private Sub Command1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command1.Click
         List1.SelectedIndex = -1
         Text1.Text = ""
         Text2.Text = ""
         Command2.Text = "应　用"
-        Xiugai = 0
+        EditingRing = 0
 
     End Sub
 
@@ -208,7 +208,7 @@ err1:   Call CloseDataBase()
             Exit Sub
         End If
         On Error GoTo L1
-        If Xiugai = 0 Then
+        If EditingRing = 0 Then
             rs = New ADODB.Recordset
             rs1 = New ADODB.Recordset
             ' Single quotes are doubled so names and paths containing them stay valid SQL
@@ -282,7 +282,7 @@ L1:     Call CloseDataBase()
     ''' </summary>
     Private Sub List1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles List1.SelectedIndexChanged
         Command2.Text = "修　改"
-        Xiugai = 1
+        EditingRing = 1
         Text1.Text = List1.Text
         Oldname = Text1.Text
         Text2.Text = GetFileUrl(List1.Text)
@@ -338,7 +338,7 @@ err1:   Call CloseDataBase2()
         Text1.Text = ""
         Text2.Text = ""
         Command2.Text = "应　用"
-        Xiugai = 0
+        EditingRing = 0
     End Sub
 
     ''' <summary>

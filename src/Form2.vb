@@ -14,14 +14,14 @@ Partial Public Class Form2
  
     ''' <summary>
     ''' Refills every choice list on the plan screen and then lists the chosen plan's rings for the
-    ''' selected day; P is the zero-based plan index to preselect in Combo1 (0 to 9, since Combo1
-    ''' gets exactly ten plans, or setting SelectedIndex throws).
+    ''' selected day; planIndex is the zero-based plan index to preselect in Combo1 (0 to 9, since
+    ''' Combo1 gets exactly ten plans, or setting SelectedIndex throws).
     ''' </summary>
-    Private Sub Resetring(ByVal P As Short)
-        ' LoadNLSZ stays True while the combos are cleared and reselected and is reset only on the
-        ' last line, so code that reads it can tell these selection changes come from this refill
-        ' rather than from the user.
-        LoadNLSZ = True
+    Private Sub Resetring(ByVal planIndex As Short)
+        ' LoadingBellSettings stays True while the combos are cleared and reselected and is reset
+        ' only on the last line, so code that reads it can tell these selection changes come from
+        ' this refill rather than from the user.
+        LoadingBellSettings = True
         rs = New Recordset
         Sqlstr = "select * from ringfile order by id"
         Call OpenDataBase()
@@ -82,7 +82,7 @@ Partial Public Class Form2
         Combo1.Items.Add("方案十")
         ' Combo1 is the only plan list that takes the caller's plan; the other plan lists are
         ' reset to fixed defaults.
-        Combo1.SelectedIndex = P
+        Combo1.SelectedIndex = planIndex
 
         Combo2.Items.Clear()
         Combo2.Items.Add("每天")
@@ -229,10 +229,10 @@ Partial Public Class Form2
         Combo32.SelectedIndex = 1
 
         rs = New Recordset
-        ' Plans are stored as 1 to 10, hence SelectedIndex + 1: P = 2 selects Combo1 index 2 and
-        ' queries project = 3. Rows for the chosen day and rows marked 0 (every day) are both
-        ' returned. Because Combo2 was just reset to 0, this first listing shows only the
-        ' every-day rows.
+        ' Plans are stored as 1 to 10, hence SelectedIndex + 1: planIndex = 2 selects Combo1 index 2
+        ' and queries project = 3. Rows for the chosen day and rows marked 0 (every day) are both
+        ' returned. Because Combo2 was just reset to 0, this first listing shows only the every-day
+        ' rows.
         Sqlstr = "select * from schedule where project=" & Combo1.SelectedIndex + 1 & " and (dayoftheweek=" & Combo2.SelectedIndex & " or dayoftheweek=0) order by starthour,startminute"
         Call OpenDataBase()
         rs.Open(Sqlstr, conn, CursorTypeEnum.adOpenStatic)
@@ -248,7 +248,7 @@ Partial Public Class Form2
         If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
         rs = Nothing
         Call CloseDataBase()
-        LoadNLSZ = False
+        LoadingBellSettings = False
     End Sub
 
     Private Sub Command16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command16.Click

@@ -31,13 +31,13 @@ Module Module1
     Public rs, rs1, rs2 As ADODB.Recordset
     Public project, MyDay, Weather As Int16
     Public Weather1, Weather2 As String
-    Public Auto, Auto1, Auto2, Auto3, Xingqi, OpenRing, ChangeSet, RingTimes, RingTimes1 As Int16
+    Public Auto, NextRingId, NextHour, NextMinute, Xingqi, OpenRing, ChangeSet, RingTimes, RingTimes1 As Int16
     Public RunTimeRecord As Date
     Public PlayNow, IsLink, FormColor As Int16
     Public AutoChange As Boolean
-    Public Register, Xiugai, Xiugai2, Xiugai3, Xiugai4 As Int16
+    Public Register, EditingRing, EditingBell, Xiugai3, Xiugai4 As Int16
     Public Oldname As String
-    Public LoadNLSZ As Boolean
+    Public LoadingBellSettings As Boolean
     ''' <summary>
     ''' Ten slots, indexes 0 to 9, which GetShortCutSong fills with one ring path per shortcut row.
     ''' </summary>
@@ -344,7 +344,7 @@ err1:
     ''' returns False.
     ''' </summary>
     Public Function ChangeLink(ByVal OnOff As Boolean) As Boolean
-        On Error GoTo walao
+        On Error GoTo err1
         OpenDataBase()
         If OnOff = False Then
             conn.Execute("update sysinfo set islink=0")
@@ -356,7 +356,7 @@ err1:
         CloseDataBase()
         ChangeLink = True
         Exit Function
-walao:
+err1:
         CloseDataBase()
         ChangeLink = False
     End Function
@@ -366,12 +366,12 @@ walao:
     ''' give the same result.
     ''' </summary>
     Public Function ChangeColor(ByVal Cno As Int16) As Int16
-        On Error GoTo walao
+        On Error GoTo err1
         OpenDataBase()
         conn.Execute("update sysinfo set backcolor=" & Cno)
         CloseDataBase()
         Return Cno
-walao:
+err1:
         CloseDataBase()
         Return 0
     End Function
@@ -433,18 +433,18 @@ err2:
     ''' <summary>
     ''' Expects text like "08:30 bell": hour and minute come from before the first space, and the
     ''' ring name from the next word. Returns the id of the matching schedule row in project
-    ''' temppro, or 0.
+    ''' plan, or 0.
     ''' </summary>
-    Public Function GetScheduleId(ByVal tempstr As String, ByVal temppro As Int16) As Int16
-        Dim temp
-        Dim temp2
+    Public Function GetScheduleId(ByVal listedText As String, ByVal plan As Int16) As Int16
+        Dim parts
+        Dim hourMinute
         Dim ringid As Int16
         ' Splitting at every space keeps only the first word of a ring name. Text with no space
-        ' leaves temp(1) missing, which raises an error that nothing here handles.
-        temp = Split(tempstr, " ", -1, CompareMethod.Text)
+        ' leaves parts(1) missing, which raises an error that nothing here handles.
+        parts = Split(listedText, " ", -1, CompareMethod.Text)
         rs2 = New ADODB.Recordset
-        Sqlstr2 = "select top 1 * from ringfile where ringname='" & Replace(temp(1), "'", "''") & "'"
-        temp2 = Split(temp(0), ":", -1, CompareMethod.Text)
+        Sqlstr2 = "select top 1 * from ringfile where ringname='" & Replace(parts(1), "'", "''") & "'"
+        hourMinute = Split(parts(0), ":", -1, CompareMethod.Text)
         OpenDataBase2()
         rs2.Open(Sqlstr2, conn2, ADODB.CursorTypeEnum.adOpenStatic)
         If Not rs2.EOF Then
@@ -453,7 +453,7 @@ err2:
         If rs2.State = ADODB.ObjectStateEnum.adStateOpen Then rs2.Close()
         CloseDataBase2()
         ' Hour and minute are compared as text, so 8 and 08 do not match.
-        Sqlstr2 = "select top 1 * from schedule where ringfile=" & ringid & " and starthour='" & Replace(temp2(0), "'", "''") & "' and startminute='" & Replace(temp2(1), "'", "''") & "' and project=" & temppro
+        Sqlstr2 = "select top 1 * from schedule where ringfile=" & ringid & " and starthour='" & Replace(hourMinute(0), "'", "''") & "' and startminute='" & Replace(hourMinute(1), "'", "''") & "' and project=" & plan
         OpenDataBase2()
         rs2.Open(Sqlstr2, conn2, ADODB.CursorTypeEnum.adOpenStatic)
         If Not rs2.EOF Then

@@ -53,7 +53,7 @@ Public Class MainWindowTests
                    Assert.Equal("下次闹铃：" & at.Hour & "时" & at.ToString("mm") & "分", MainWindow.Label18.Text)
                    TickAt(at)
                    Assert.Equal("Playing 1/3: bell2.wav", MainWindow.Player.Text)
-                   Assert.Equal(59S, Auto3)
+                   Assert.Equal(59S, NextMinute)
                    ' The settings window asks for a reload through ChangeSet.
                    Ui.Sql("delete from schedule;")
                    ChangeSet = 1
@@ -159,10 +159,10 @@ Public Class MainWindowTests
                    For day As Integer = 0 To 6
                        Ui.Sql("delete from schedule where project=2 and dayoftheweek=0;")
                        MainWindow.Combo2.SelectedIndex = day
-                       Assert.Equal(CShort(51 + day), Auto3)
+                       Assert.Equal(CShort(51 + day), NextMinute)
                    Next
                    MainWindow.Combo1.SelectedIndex = 0
-                   Assert.Equal(40S, Auto3)
+                   Assert.Equal(40S, NextMinute)
                    MainWindow.Combo3.SelectedIndex = 1
                    Assert.Equal(1S, Weather)
                    Assert.Equal("手动调整模式", MainWindow.WeatherTxt.Text)

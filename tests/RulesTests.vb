@@ -7,7 +7,7 @@ Public Class RulesTests
 
     Private Shared Function NextBell(ByVal weather As Short) As String
         Auto = Ui.Invoke(MainWindow, "LoadAutoRing", 1S, MyDay, weather)
-        Return If(Auto = 0, "none", Auto2 & ":" & Auto3)
+        Return If(Auto = 0, "none", NextHour & ":" & NextMinute)
     End Function
 
     <Fact>
