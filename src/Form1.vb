@@ -304,10 +304,8 @@ Public Class Form1
         End
     End Sub
     Private Sub aboutme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aboutme.Click
-        Dim aaa As String
-        aaa = "author@mail.example 小铃工作室出品" & vbLf & vbLf & Softver
         ' Shows the version text set into Softver during Form1_Load.
-        MsgBox(aaa, MsgBoxStyle.OkOnly, "Copyright 2012 示例学校版权所有")
+        MsgBox("author@mail.example 小铃工作室出品" & vbLf & vbLf & Softver, MsgBoxStyle.OkOnly, "Copyright 2012 示例学校版权所有")
     End Sub
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         ' Each click swaps the button image, toggles AutoRing between 0 and 1, and enables or
@@ -392,11 +390,9 @@ Public Class Form1
 #End Region
 #Region "时间显示"
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim mm As String
         ' Literal Chinese characters pass through ToString unchanged; ddd is the current culture's
         ' short weekday name. Timer1 fires every 1000 ms.
-        mm = Now.ToString("现在是yyyy年M月d日 HH:mm:ss ddd")
-        Label16.Text = mm
+        Label16.Text = Now.ToString("现在是yyyy年M月d日 HH:mm:ss ddd")
     End Sub
 #End Region
 #Region "播放文件"
@@ -496,7 +492,7 @@ Public Class Form1
         If ListBox1.SelectedIndex < 0 Then Exit Sub
 
         Dim i As Int16
-        Dim item = New Object
+        Dim item As Object
 
         With ListBox1
             i = .SelectedIndex
@@ -515,7 +511,7 @@ Public Class Form1
         If ListBox1.SelectedIndex < 0 Then Exit Sub
 
         Dim i As Int16
-        Dim item = New Object
+        Dim item As Object
 
         With ListBox1
             i = .SelectedIndex
@@ -784,7 +780,7 @@ L0:     ClickButton = 1
                 OpenRing = 0
                 ' The schedule is reloaded even after a failed play, so the next bell is still
                 ' picked up.
-                If PlayRing(Int(NextRingId)) = False Then
+                If PlayRing(NextRingId) = False Then
                     Label17.Text = "出现错误，铃声未能正常播放！"
                     PlayNow = 0
                     Auto = LoadAutoRing(project, MyDay, Weather)
@@ -823,7 +819,6 @@ L0:     ClickButton = 1
 
         On Error GoTo L0
         Media = Player.newMedia(GetRingUrl(id))
-        CurrentList.clear()
         CurrentList.clear()
         For i = 0 To RingTimes
             CurrentList.appendItem(Media)

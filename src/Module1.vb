@@ -157,9 +157,8 @@ err1:
     ''' </summary>
     Public Sub GetPlayList()
         OpenDataBase()
-        Dim listSql As String = "select * from playlist order by id"
         rs = New ADODB.Recordset
-        rs.Open(listSql, conn, ADODB.CursorTypeEnum.adOpenStatic)
+        rs.Open("select * from playlist order by id", conn, ADODB.CursorTypeEnum.adOpenStatic)
         If Not rs.EOF Then
             ' 维持 DO 循环。
             Do While Not rs.EOF
