@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test for each job of the main window, J1 to J18, through Form1's default instance.
+''' One test for each job of the main window through Form1's default instance.
 ''' </summary>
 Public Class MainWindowTests
 
@@ -18,7 +18,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J01_StartMakesTheDefaultInstanceMainAndStopsAtTheSerialCheck()
+    Public Sub StartMakesTheDefaultInstanceMainAndStopsAtTheSerialCheck()
         Ui.Run(Sub()
                    Dim app As New Global.WindowsApplication1.My.MyApplication
                    Ui.Invoke(app, "OnCreateMainForm")
@@ -35,7 +35,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J02_Clock()
+    Public Sub ClockShowsTheDateAndTime()
         Ui.Run(Sub()
                    Ui.Invoke(MainWindow, "Timer1_Tick", Nothing, EventArgs.Empty)
                    Assert.StartsWith("现在是" & Now.Year & "年", MainWindow.Label16.Text)
@@ -43,7 +43,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J03_AutomaticBellRingsAtItsMinuteThenLoadsTheNext()
+    Public Sub AutomaticBellRingsAtItsMinuteThenLoadsTheNext()
         Ui.Run(Sub()
                    Ui.Behind()
                    Dim at As Date = Now.AddMinutes(1)
@@ -64,7 +64,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J04_ModeButtonSwitchesTheRingTimer()
+    Public Sub ModeButtonSwitchesTheRingTimer()
         Ui.Run(Sub()
                    Ui.Behind()
                    ' The program starts in automatic mode: Form1_Load's AutoRing and the designer's Ring.
@@ -83,7 +83,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J05_QuickButtonPlaysItsSound()
+    Public Sub QuickButtonPlaysItsSound()
         Ui.Run(Sub()
                    Ui.Invoke(MainWindow, "LoadShortCut")
                    GetShortCutSong()
@@ -94,7 +94,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J06_OpenPlaysTheChosenFile()
+    Public Sub OpenPlaysTheChosenFile()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Pick(MainWindow.OpenFileDialog1, Fullpath & "ring/music1.wav")
@@ -104,7 +104,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J07_PlaylistLoadsAndIsEdited()
+    Public Sub PlaylistLoadsAndIsEdited()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Sql("insert into playlist(filestr) values ('a.wav'), ('b.wav');")
@@ -127,7 +127,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J07_PlaylistIsSavedPlayedAndCleared()
+    Public Sub PlaylistIsSavedPlayedAndCleared()
         Ui.Run(Sub()
                    Ui.Behind()
                    MainWindow.ListBox1.Items.Clear()
@@ -149,7 +149,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J08_PlanDayAndWeatherChoicesReloadTheNextBell()
+    Public Sub PlanDayAndWeatherChoicesReloadTheNextBell()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Sql("delete from schedule; " & Ui.Bell & "(1,'23','40',0,0,0,1), (1,'23','30',0,0,0,2), (1,'23','51',1,0,0,2), (1,'23','52',2,0,0,2)," &
@@ -171,7 +171,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J09_WeatherFromTheServiceChoosesTheMode()
+    Public Sub WeatherFromTheServiceChoosesTheMode()
         Dim service As Process = Ui.WeatherStandIn()
         Try
             Assert.Equal({"晴", "0", "0", "", "True", "False"}, Ui.WeatherShown("北京", True))
@@ -182,7 +182,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J10_NetworkingChoiceIsSaved()
+    Public Sub NetworkingChoiceIsSaved()
         Ui.Run(Sub()
                    Ui.Behind()
                    MainWindow.Check2.Checked = True
@@ -196,7 +196,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J11_TimeSyncOffersNetworkingThenLoadsThePage()
+    Public Sub TimeSyncOffersNetworkingThenLoadsThePage()
         Ui.Run(Sub()
                    Ui.Behind()
                    MainWindow.Check2.Checked = False
@@ -211,7 +211,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J12_SkinsAreShownChosenAndSaved()
+    Public Sub SkinsAreShownChosenAndSaved()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Click(MainWindow.skin)
@@ -232,7 +232,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J13_AlwaysOnTop()
+    Public Sub TopMostFollowsItsCheckBox()
         Ui.Run(Sub()
                    MainWindow.Check1.Checked = False
                    Assert.False(MainWindow.TopMost)
@@ -242,7 +242,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J14_ChannelButtonCyclesTheBalance()
+    Public Sub ChannelButtonCyclesTheBalance()
         Ui.Run(Sub()
                    Balance = 0
                    For Each expected As Integer In {-100, 100, 0}
@@ -254,7 +254,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J15_WindowMinimisesToTheTrayDragsClosesAndShowsAbout()
+    Public Sub WindowMinimisesToTheTrayDragsClosesAndShowsAbout()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Click(MainWindow.Winmini)
@@ -283,7 +283,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J16_TrialStopsRingingAfterTwoHours()
+    Public Sub TrialStopsRingingAfterTwoHours()
         Ui.Run(Sub()
                    Ui.Behind()
                    MainWindow.Ring.Enabled = True
@@ -297,7 +297,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J17_PowerOffTimeIsShownAndReachesTheWindowsApi()
+    Public Sub PowerOffTimeIsShownAndReachesTheWindowsApi()
         Ui.Run(Sub()
                    Ui.Behind()
                    Dim at As Date = Now.AddMinutes(1)
@@ -317,7 +317,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub J18_SettingsLabelStopsPlaybackAndOpensTheSettings()
+    Public Sub SettingsLabelStopsPlaybackAndOpensTheSettings()
         Ui.Run(Sub()
                    Ui.Behind()
                    Ui.Click(MainWindow.Label7)

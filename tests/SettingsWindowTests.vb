@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test for each job of the settings window, J19 to J26, through Form2's default instance.
+''' One test for each job of the settings window through Form2's default instance.
 ''' </summary>
 Public Class SettingsWindowTests
 
@@ -18,7 +18,7 @@ Public Class SettingsWindowTests
     End Function
 
     <Fact>
-    Public Sub J19_RingFilesAreListedEditedAddedAndDeleted()
+    Public Sub RingFilesAreListedEditedAddedAndDeleted()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
                    Assert.Equal({"上课铃", "下课铃", "广播体操"}, Items(f.List1))
@@ -45,7 +45,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J20_BellsAreListedLoadedChangedAddedAndDeleted()
+    Public Sub BellsAreListedLoadedChangedAddedAndDeleted()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
                    f.TabControl1.SelectedTab = f.TabPage2
@@ -80,7 +80,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J21_PlanIsCopiedOverTheTarget()
+    Public Sub PlanIsCopiedOverTheTarget()
         Ui.Run(Sub()
                    Ui.Sql(Ui.Bell & "(1,'07','00',0,0,0,3);")
                    Dim f As Form2 = Opened()
@@ -98,7 +98,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J22_QuickButtonsAreSavedOntoTheMainWindow()
+    Public Sub QuickButtonsAreSavedOntoTheMainWindow()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
                    f.TabControl1.SelectedTab = f.TabPage3
@@ -114,7 +114,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J23_PowerOffTimesFollowThePlanChosen()
+    Public Sub PowerOffTimesFollowThePlanChosen()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
                    f.TabControl1.SelectedTab = f.TabPage4
@@ -140,7 +140,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J24_RegistrationShowsUnlocksAndRefusesAWrongSerial()
+    Public Sub RegistrationShowsUnlocksAndRefusesAWrongSerial()
         Ui.Run(Sub()
                    Dim f As Form2 = Opened()
                    f.TabControl1.SelectedTab = f.TabPage5
@@ -162,7 +162,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J25_AboutShowsTheVersionAndTheBuyButtonCallsRundll32()
+    Public Sub AboutShowsTheVersionAndTheBuyButtonCallsRundll32()
         Ui.Run(Sub()
                    Softver = "V3"
                    Dim f As Form2 = Opened()
@@ -173,7 +173,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Public Sub J26_EveryCloseShowsTheMainWindowAgain()
+    Public Sub EveryCloseShowsTheMainWindowAgain()
         Ui.Run(Sub()
                    For i As Integer = 0 To 6
                        Dim f As Form2 = Opened()
