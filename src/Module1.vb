@@ -380,11 +380,10 @@ err1:
         ' An empty filestr returns 0 and stores nothing. Otherwise adds one playlist row and
         ' returns 1, or returns 0 on error.
         On Error GoTo err2
-        OpenDataBase()
         If filestr = "" Then
-            CloseDataBase()
             Return 0
         End If
+        OpenDataBase()
 
         ' Doubles single quotes for the SQL literal, so a's.mp3 is written as 'a''s.mp3'.
         conn.Execute("insert into playlist(filestr) values ('" & Replace(filestr, "'", "''") & "')")
@@ -450,10 +449,9 @@ err2:
             ringid = rs2.Fields("id").Value
         End If
         If rs2.State = ADODB.ObjectStateEnum.adStateOpen Then rs2.Close()
-        CloseDataBase2()
-        ' Hour and minute are compared as text, so 8 and 08 do not match.
+        ' Hour and minute are compared as text, so 8 and 08 do not match. The second query runs on
+        ' the same conn2, which is closed once at the end.
         Sqlstr2 = "select top 1 * from schedule where ringfile=" & ringid & " and starthour='" & Replace(hourMinute(0), "'", "''") & "' and startminute='" & Replace(hourMinute(1), "'", "''") & "' and project=" & plan
-        OpenDataBase2()
         rs2.Open(Sqlstr2, conn2, ADODB.CursorTypeEnum.adOpenStatic)
         If Not rs2.EOF Then
             GetScheduleId = rs2.Fields("id").Value
